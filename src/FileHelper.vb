@@ -13,7 +13,7 @@ Module FileHelper
     Public Profiles_Path As String = System.AppDomain.CurrentDomain.BaseDirectory & "BotOrganizer\Profiles"
     Public Plugins_Path As String = System.AppDomain.CurrentDomain.BaseDirectory & "BotOrganizer\Openkore Plugins"
     Public SkinBtnPath As String = System.AppDomain.CurrentDomain.BaseDirectory & "BotOrganizer\SKIN\"
-    Public SkinBtnPath_Toolbar As String = System.AppDomain.CurrentDomain.BaseDirectory & "BotOrganizer\SKIN\Toolbar\"
+    Public SkinBtnPath_Toolbar As String = (System.AppDomain.CurrentDomain.BaseDirectory & "BotOrganizer\SKIN\Toolbar\").Replace("\"c, Path.DirectorySeparatorChar)
     Public UseIntegrated As Boolean
     Public BotFilesPath As String = "BotOrganizer\Profiles\"
     Public DefaultFilesPath As String = System.AppDomain.CurrentDomain.BaseDirectory & "BotOrganizer\Profiles\Default"

@@ -1,8 +1,8 @@
 Public Class frmMAP
     Public isShown As Boolean = False
 
-    Private Sub frmMAP_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
-        isShown = True
+    Private Sub frmMAP_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated, Me.VisibleChanged
+        isShown = Me.Visible
     End Sub
 
     Private Sub frmMAP_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
