@@ -129,6 +129,8 @@ Module FileHelper
                     Path_Editor = SplitStr(line, "=", True)
                 Case "use integrated editor"
                     UseIntegrated = CBool(SplitStr(line, "=", True))
+                Case "openkore path"
+                    Path_Openkore = SplitStr(line, "=", True)
             End Select
         End While
 

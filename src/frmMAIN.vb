@@ -180,7 +180,7 @@ Public Class frmMAIN
         For Each F As FileInfo In finfo
             ' OpenFile appends the list's selected text to the folder path, so the text shown for
             ' each item has to be the bare file name.
-            target.Items.Add(F)
+            target.Items.Add(F.Name)
         Next
     End Sub
 #End Region
@@ -740,17 +740,18 @@ Public Class frmMAIN
         Select Case where
             Case 0
                 ' These paths come from the text boxes the user can edit, so each one is checked
-                ' before Explorer is started.
+                ' before Explorer is started. Quoted, the path reaches it whole, backslashes and
+                ' spaces included.
                 If Directory.Exists(txtPConf.Text) Then
-                    Process.Start("explorer.exe", txtPConf.Text)
+                    Process.Start("explorer.exe", Chr(34) & txtPConf.Text & Chr(34))
                 End If
             Case 1
                 If Directory.Exists(txtPLog.Text) Then
-                    Process.Start("explorer.exe", txtPLog.Text)
+                    Process.Start("explorer.exe", Chr(34) & txtPLog.Text & Chr(34))
                 End If
             Case 2
                 If Directory.Exists(txtPPlug.Text) Then
-                    Process.Start("explorer.exe", txtPPlug.Text)
+                    Process.Start("explorer.exe", Chr(34) & txtPPlug.Text & Chr(34))
                 End If
         End Select
     End Sub

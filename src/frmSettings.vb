@@ -25,6 +25,10 @@ Public Class frmSettings
         Me.Close()
     End Sub
 
+    Private Sub cmdCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCancel.Click
+        Me.Close()
+    End Sub
+
     Private Sub cmdBrowse_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdBrowse.Click
         Dim folder As String = FileHelper.FolderBrowse("Browse for openkore folder")
 
