@@ -32,9 +32,10 @@ Public Class frmSettings
     Private Sub cmdBrowse_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdBrowse.Click
         Dim folder As String = FileHelper.FolderBrowse("Browse for openkore folder")
 
-        ' A result of one character or fewer leaves the current path unchanged.
+        ' A result of one character or fewer leaves the current path unchanged. FileHelper appends
+        ' names to the Openkore path directly, so it gets the separator the dialog leaves off.
         If folder.Length > 1 Then
-            txtOpath.Text = folder
+            txtOpath.Text = folder.TrimEnd(Path.DirectorySeparatorChar) & Path.DirectorySeparatorChar
         End If
     End Sub
 

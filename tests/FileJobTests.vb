@@ -66,6 +66,14 @@ Public Class FileJobTests
 
             main.cmdSETTING.PerformClick()
             settings = Application.OpenForms.OfType(Of frmSettings).Last
+            settings.txtOpath.Clear()
+            Answering(Sub() settings.cmdBrowse.PerformClick(),
+                      Sub(f)
+                          Dim tree As TreeView = f.Controls.OfType(Of TreeView).First
+                          tree.SelectedNode = tree.Nodes(0).Nodes.Cast(Of TreeNode).First(Function(n) n.Text = "Personal")
+                          f.AcceptButton.PerformClick()
+                      End Sub)
+            Assert.Equal(Environment.GetFolderPath(Environment.SpecialFolder.Personal) & Path.DirectorySeparatorChar, settings.txtOpath.Text)
             settings.txtOpath.Text = "/opt/openkore/"
             settings.txtEditor.Text = "gedit"
             settings.cmdSave.PerformClick()
