@@ -5,7 +5,7 @@ Public Class FileJobTests
 
     Private Function MainWithBot() As frmMAIN
         Dim main As frmMAIN = ShowMain()
-        Answering(Sub() main.cmdNEW_BOT.PerformClick(), Prompt("Alpha"), Press(DialogResult.OK))
+        AddBot(main, "Alpha")
         File.WriteAllText(Base & "BotOrganizer/Profiles/Alpha/Config/config.txt", "")
         File.WriteAllText(Base & "BotOrganizer/Profiles/Alpha/Logs/console.txt", "")
         SelectBot(main, "Alpha")

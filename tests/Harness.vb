@@ -102,6 +102,16 @@ Module Harness
                End Sub
     End Function
 
+    ''' <summary>New > Bot Profile, named name, its message answered.</summary>
+    Public Function AddBot(ByVal main As frmMAIN, ByVal name As String) As List(Of String)
+        Return Answering(Sub() main.cmdNEW_BOT.PerformClick(), Prompt(name), Press(DialogResult.OK))
+    End Function
+
+    ''' <summary>New > Group, named name, a message answered.</summary>
+    Public Function AddGroup(ByVal main As frmMAIN, ByVal name As String) As List(Of String)
+        Return Answering(Sub() main.cmdNEW_GROUP.PerformClick(), Prompt(name), Press(DialogResult.OK))
+    End Function
+
     ''' <summary>Selects the bot named name in the list, as a click on it does.</summary>
     Public Sub SelectBot(ByVal main As frmMAIN, ByVal name As String)
         main.lstBOTS.Items.Cast(Of ListViewItem).First(Function(i) i.Text = name).Selected = True

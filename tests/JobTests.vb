@@ -3,14 +3,6 @@
 ''' </summary>
 Public Class JobTests
 
-    Private Function NewBot(ByVal main As frmMAIN, ByVal name As String) As List(Of String)
-        Return Answering(Sub() main.cmdNEW_BOT.PerformClick(), Prompt(name), Press(DialogResult.OK))
-    End Function
-
-    Private Function NewGroup(ByVal main As frmMAIN, ByVal name As String) As List(Of String)
-        Return Answering(Sub() main.cmdNEW_GROUP.PerformClick(), Prompt(name))
-    End Function
-
     <Fact>
     Public Sub StartShowsToolbarGroupsAndProfiles()
         ResetAndOpen()
@@ -26,10 +18,10 @@ Public Class JobTests
     <Fact>
     Public Sub NewBotProfileIsListedWithItsFoldersAndATakenNameIsRefused()
         Using main As frmMAIN = ShowMain()
-            Assert.Equal({"New Profile - Enter a name for the Profile", "Bot Profile added!"}, NewBot(main, "Alpha"))
+            Assert.Equal({"New Profile - Enter a name for the Profile", "Bot Profile added!"}, AddBot(main, "Alpha"))
             Assert.Equal("Alpha", main.lstBOTS.Items(0).Text)
             Assert.True(Directory.Exists(Base & "BotOrganizer/Profiles/Alpha/Config"))
-            Assert.Equal("Name is already taken", NewBot(main, "Alpha").Last)
+            Assert.Equal("Name is already taken", AddBot(main, "Alpha").Last)
             Assert.Equal(1, main.lstBOTS.Items.Count)
         End Using
     End Sub
@@ -37,17 +29,17 @@ Public Class JobTests
     <Fact>
     Public Sub NewGroupIsListedInBothCombosAndATakenNameIsRefused()
         Using main As frmMAIN = ShowMain()
-            Assert.Equal({"New Group - Enter a name for the Group"}, NewGroup(main, "Farmers"))
+            Assert.Equal({"New Group - Enter a name for the Group"}, AddGroup(main, "Farmers"))
             Assert.Contains("Farmers", main.cmbGROUP.Items.Cast(Of String))
             Assert.Contains("Farmers", main.cmbGroup2.Items.Cast(Of String))
-            Assert.Equal("Name is already taken", NewGroup(main, "Farmers").Last)
+            Assert.Equal("Name is already taken", AddGroup(main, "Farmers").Last)
         End Using
     End Sub
 
     <Fact>
     Public Sub SelectingAProfileShowsItsDetailsFilesAndLastStatus()
         Using main As frmMAIN = ShowMain()
-            NewBot(main, "Alpha")
+            AddBot(main, "Alpha")
             File.WriteAllText(Base & "BotOrganizer/Profiles/Alpha/Config/config.txt", "")
             File.WriteAllLines(Base & "BotOrganizer/Profiles/Alpha/Logs/status.yml", {"charName: Hero", "connectionState: ""in game"""})
             SelectBot(main, "Alpha")
@@ -66,8 +58,8 @@ Public Class JobTests
     <Fact>
     Public Sub SaveRenamesTheProfileAndItsFolderAndKeepsTheOtherFields()
         Using main As frmMAIN = ShowMain()
-            NewBot(main, "Alpha")
-            NewGroup(main, "Farmers")
+            AddBot(main, "Alpha")
+            AddGroup(main, "Farmers")
             SelectBot(main, "Alpha")
             main.TabControl1.SelectedTab = main.TabPage4
             main.txtName.Text = "Beta"
@@ -85,7 +77,7 @@ Public Class JobTests
     Public Sub DeleteRemovesTheSelectedProfileWithItsFolder()
         Using main As frmMAIN = ShowMain()
             Assert.Equal({"There is no selected Bot"}, Answering(Sub() main.DeleteSelectedToolStripMenuItem.PerformClick(), Press(DialogResult.OK)))
-            NewBot(main, "Alpha")
+            AddBot(main, "Alpha")
             SelectBot(main, "Alpha")
             Answering(Sub() main.BotProfileToolStripMenuItem.PerformClick(), Press(DialogResult.Yes), Press(DialogResult.OK))
             Assert.Empty(main.lstBOTS.Items)
@@ -97,8 +89,8 @@ Public Class JobTests
     <Fact>
     Public Sub DeleteGroupMovesItsBotsToAllAndAllStays()
         Using main As frmMAIN = ShowMain()
-            NewBot(main, "Alpha")
-            NewGroup(main, "Farmers")
+            AddBot(main, "Alpha")
+            AddGroup(main, "Farmers")
             SetGroup("Farmers", "All")
             main.cmbGROUP.Text = "Farmers"
             Assert.Equal("Group Deleted", Answering(Sub() main.GroupToolStripMenuItem.PerformClick(), Press(DialogResult.Yes), Press(DialogResult.OK)).Last)
@@ -114,11 +106,11 @@ Public Class JobTests
     Public Sub AGroupShowsOnlyItsBotsAndAColumnSortsBothWays()
         Using main As frmMAIN = ShowMain()
             For Each name As String In {"Bravo", "Alpha", "Charlie"}
-                NewBot(main, name)
+                AddBot(main, name)
             Next
-            NewGroup(main, "Farmers")
+            AddGroup(main, "Farmers")
             SetGroup("Farmers", "All")
-            NewBot(main, "Delta")
+            AddBot(main, "Delta")
             main.cmbGROUP.SelectedItem = "Farmers"
             Assert.Equal({"Alpha", "Bravo", "Charlie"}, main.lstBOTS.Items.Cast(Of ListViewItem).Select(Function(i) i.Text))
             Dim clickColumn As MethodInfo = GetType(ListView).GetMethod("OnColumnClick", BindingFlags.NonPublic Or BindingFlags.Instance)
@@ -133,7 +125,7 @@ Public Class JobTests
     Public Sub RunStartsTheSelectedBotsInterfaceWithItsFolders()
         Using main As frmMAIN = ShowMain()
             Assert.Equal({"No Bot Profile Selected"}, Answering(Sub() main.cmdSTART.PerformClick(), Press(DialogResult.OK)))
-            NewBot(main, "Alpha")
+            AddBot(main, "Alpha")
             SelectBot(main, "Alpha")
             main.cmdSTART.PerformClick()
             Dim folder As String = Base & "BotOrganizer\Profiles\Alpha\"
@@ -144,8 +136,8 @@ Public Class JobTests
     <Fact>
     Public Sub RunGroupStartsOnlyTheBotsIncludedInGroupRun()
         Using main As frmMAIN = ShowMain()
-            NewBot(main, "Alpha")
-            NewBot(main, "Bravo")
+            AddBot(main, "Alpha")
+            AddBot(main, "Bravo")
             Dim folder As String = "BotOrganizer\Profiles\Bravo\"
             EditProfile("Bravo", "Bravo", "All", 2, 1, folder & "Config", folder & "Logs", folder & "Plugin")
             Answering(Sub() main.tsRunGrp.PerformClick(), Press(DialogResult.Yes))
@@ -158,7 +150,7 @@ Public Class JobTests
     <Fact>
     Public Sub MapViewerPaintsTheSelectedBotsSpotEachSecond()
         Using main As frmMAIN = ShowMain()
-            NewBot(main, "Alpha")
+            AddBot(main, "Alpha")
             Directory.CreateDirectory(Base & "fields")
             File.WriteAllBytes(Base & "fields/test.fld", New Byte() {20, 0, 10, 0}.Concat(Enumerable.Repeat(CByte(0), 200)).ToArray)
             File.WriteAllLines(Base & "BotOrganizer/Profiles/Alpha/Logs/status.yml", {"fieldName: test", "x: 5", "y: 2"})

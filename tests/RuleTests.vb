@@ -94,7 +94,7 @@ Public Class RuleTests
     <Fact>
     Public Sub StatusReadingStopsAtNotLoggedIn()
         Using main As frmMAIN = ShowMain()
-            Answering(Sub() main.cmdNEW_BOT.PerformClick(), Prompt("Alpha"), Press(DialogResult.OK))
+            AddBot(main, "Alpha")
             File.WriteAllLines(Base & "BotOrganizer/Profiles/Alpha/Logs/status.yml", {"connectionState: ""not logged in""", "charName: Hero"})
             SelectBot(main, "Alpha")
             Assert.Equal("Last Bot Status: not logged in", main.grpStat.Text)
