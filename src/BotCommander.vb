@@ -40,17 +40,20 @@ Module BotCommander
 
         SQLreader = SQLcommand.ExecuteReader()
 
-        While (SQLreader.Read() = True)
-            ' Stored paths are relative, so each is joined to Path_Openkore. Bot "Alpha" runs with
-            ' --control="<base>BotOrganizer\Profiles\Alpha\Config".
-            bot.FileName = FileHelper.Path_Openkore & NumToInterface(SQLreader.Item("BotInterface"))
-            bot.Arguments = "--control=""" & FileHelper.Path_Openkore & SQLreader.Item("Conf_Path") & """ " & _
-            "--logs=""" & FileHelper.Path_Openkore & SQLreader.Item("Logs_Path") & """ " & _
-            "--plugins=""" & FileHelper.Path_Openkore & SQLreader.Item("Plug_Path") & """"
-            bot.WindowStyle = ProcessWindowStyle.Normal
-            Process.Start(bot)
+        Try
+            While (SQLreader.Read() = True)
+                ' Stored paths are relative, so each is joined to Path_Openkore. Bot "Alpha" runs with
+                ' --control="<base>BotOrganizer\Profiles\Alpha\Config".
+                bot.FileName = FileHelper.Path_Openkore & NumToInterface(SQLreader.Item("BotInterface"))
+                bot.Arguments = "--control=""" & FileHelper.Path_Openkore & SQLreader.Item("Conf_Path") & """ " & _
+                "--logs=""" & FileHelper.Path_Openkore & SQLreader.Item("Logs_Path") & """ " & _
+                "--plugins=""" & FileHelper.Path_Openkore & SQLreader.Item("Plug_Path") & """"
+                bot.WindowStyle = ProcessWindowStyle.Normal
+                Process.Start(bot)
 
-        End While
-        SQLreader.Close()
+            End While
+        Finally
+            SQLreader.Close()
+        End Try
     End Sub
 End Module

@@ -41,9 +41,15 @@ Module Database
         ' Let's try to start it
         Try
             ' The row is inserted first, so a name the database rejects stops before any folder is
-            ' copied. Exceptions from the copy are not SQLiteException and reach the caller.
+            ' copied. A failed copy removes the row again, so the name stays free, and its
+            ' exception, not a SQLiteException, reaches the caller.
             SQLcommand.ExecuteNonQuery()
-            FileHelper.CopyDirectory(DefaultFilesPath, Profiles_Path & "\" & BotName)
+            Try
+                FileHelper.CopyDirectory(DefaultFilesPath, Profiles_Path & "\" & BotName)
+            Catch
+                DeleteProfile(BotName)
+                Throw
+            End Try
             MsgBox("Bot Profile added!")
             sucess = True
         Catch ex As SQLiteException

@@ -122,19 +122,21 @@ Module FileHelper
         Dim line As String
 
         Dim FileRead As New System.IO.StreamReader(conf_path)
-        While FileRead.EndOfStream = False
-            line = FileRead.ReadLine()
-            Select Case SplitStr(line, "=", False).ToLower
-                Case "editor"
-                    Path_Editor = SplitStr(line, "=", True)
-                Case "use integrated editor"
-                    UseIntegrated = CBool(SplitStr(line, "=", True))
-                Case "openkore path"
-                    Path_Openkore = SplitStr(line, "=", True)
-            End Select
-        End While
-
-        FileRead.Close()
+        Try
+            While FileRead.EndOfStream = False
+                line = FileRead.ReadLine()
+                Select Case SplitStr(line, "=", False).ToLower
+                    Case "editor"
+                        Path_Editor = SplitStr(line, "=", True)
+                    Case "use integrated editor"
+                        UseIntegrated = CBool(SplitStr(line, "=", True))
+                    Case "openkore path"
+                        Path_Openkore = SplitStr(line, "=", True)
+                End Select
+            End While
+        Finally
+            FileRead.Close()
+        End Try
     End Sub
 
 

@@ -173,8 +173,12 @@ Public Class frmMAIN
     ''' <param name="target"></param>
     ''' <remarks></remarks>
     Private Sub ListFiles(ByVal path As String, ByVal target As ListBox)
-        ' GetFiles throws if the folder does not exist. Nothing here catches that.
+        ' A folder that does not exist lists no files.
         Dim fiinfo = New DirectoryInfo(path)
+        If Not fiinfo.Exists Then
+            target.Items.Clear()
+            Return
+        End If
         Dim finfo() As FileInfo = fiinfo.GetFiles
         target.Items.Clear()
         For Each F As FileInfo In finfo
@@ -229,6 +233,11 @@ Public Class frmMAIN
     Private Sub SaveChanges()
         Dim horde As Integer
         Dim iterface As Integer
+        ' selt is empty before any selection and after a delete.
+        If selt = "" Then
+            MessageBox.Show("No Bot Profile Selected", "Error", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            Return
+        End If
         If chkRun.Checked = True Then
             horde = 1
         Else
@@ -237,14 +246,17 @@ Public Class frmMAIN
 
         iterface = StrToInterfaceNum(cmbINT.Text)
         ' The record is looked up by the old name in selt. Its new paths are built from the new
-        ' name, so the database already points at the new folder before it is moved below.
-        EditProfile(selt, txtName.Text, cmbGroup2.Text, iterface, horde, BotFilesPath & txtName.Text & "\Config", BotFilesPath & txtName.Text & "\Logs", BotFilesPath & txtName.Text & "\Plugin")
+        ' name, so the database already points at the new folder before it is moved below. A name
+        ' that is already taken leaves both unchanged.
+        If Not EditProfile(selt, txtName.Text, cmbGroup2.Text, iterface, horde, BotFilesPath & txtName.Text & "\Config", BotFilesPath & txtName.Text & "\Logs", BotFilesPath & txtName.Text & "\Plugin") Then Return
         ' The names are compared ignoring case because Windows paths ignore case. A rename that
         ' only changes case keeps the existing folder where it is.
         If selt.ToLower <> txtName.Text.ToLower Then
             ' Move the dirs and files to the new location, so it's wherever it should be
             System.IO.Directory.Move(Path_Openkore & BotFilesPath & selt, Path_Openkore & BotFilesPath & txtName.Text)
         End If
+        ' The next save looks the record up by its new name.
+        selt = txtName.Text
         MessageBox.Show("Saved settings!", "Sucess", MessageBoxButtons.OK, MessageBoxIcon.Information)
         BotLister(cmbGROUP.Text)
 
@@ -803,53 +815,56 @@ Public Class frmMAIN
                 If F.Extension = ".yml" Then
                     'read the last running log
                     Dim sr As New StreamReader(F.FullName)
+                    Try
 
-                    'Probe 
-                    Dim line As String
-                    Dim seglin As String
-                    Dim map, x, y As String
-                    While sr.EndOfStream = False
-                        line = sr.ReadLine
-                        seglin = SplitStr(line, ": ")
+                        'Probe 
+                        Dim line As String
+                        Dim seglin As String
+                        Dim map, x, y As String
+                        While sr.EndOfStream = False
+                            line = sr.ReadLine
+                            seglin = SplitStr(line, ": ")
 
-                        'Get the char name
-                        If seglin = "charName" Then
-                            txtCname.Text = SplitStr(line, ":", True).Trim
-                            Continue While
-                        End If
-
-                        'Get status and end
-                        If seglin = "connectionState" Then
-                            grpStat.Text = "Last Bot Status: " & SplitStr(line, ":", True).Replace(Chr(34), "").Trim
-                            ' A "not logged in" state stops reading this file. Any fieldName lines
-                            ' after it are never reached, so the map keeps its previous picture.
-                            If grpStat.Text = "Last Bot Status: not logged in" Then
-                                Exit While
-                            Else
+                            'Get the char name
+                            If seglin = "charName" Then
+                                txtCname.Text = SplitStr(line, ":", True).Trim
                                 Continue While
                             End If
-                        End If
 
-                        'Get map and pos info
-                        If seglin = "fieldName" Then
-                            ' This expects the two lines right after fieldName to hold x and then
-                            ' y, in that order. Reordered keys would feed the wrong values into
-                            ' PaintLocation.
-                            map = SplitStr(line, ":", True).Trim
-                            line = sr.ReadLine
-                            x = SplitStr(line, ":", True).Trim
-                            line = sr.ReadLine
-                            y = SplitStr(line, ":", True).Trim
-                            ' The field file is only read and painted while the map window is
-                            ' showing. The "fields\" path is relative, so it resolves against the
-                            ' process's current directory.
-                            If MapViewer.isShown Then
-                                MapPrev.ReadFieldFile("fields\" & map & ".fld")
-                                MapViewer.pctMAP.Image = MapPrev.PaintLocation(x, y)
+                            'Get status and end
+                            If seglin = "connectionState" Then
+                                grpStat.Text = "Last Bot Status: " & SplitStr(line, ":", True).Replace(Chr(34), "").Trim
+                                ' A "not logged in" state stops reading this file. Any fieldName lines
+                                ' after it are never reached, so the map keeps its previous picture.
+                                If grpStat.Text = "Last Bot Status: not logged in" Then
+                                    Exit While
+                                Else
+                                    Continue While
+                                End If
                             End If
-                        End If
-                    End While
-                    sr.Close()
+
+                            'Get map and pos info
+                            If seglin = "fieldName" Then
+                                ' This expects the two lines right after fieldName to hold x and then
+                                ' y, in that order. Reordered keys would feed the wrong values into
+                                ' PaintLocation.
+                                map = SplitStr(line, ":", True).Trim
+                                line = sr.ReadLine
+                                x = SplitStr(line, ":", True).Trim
+                                line = sr.ReadLine
+                                y = SplitStr(line, ":", True).Trim
+                                ' The field file is only read and painted while the map window is
+                                ' showing. The "fields\" path is relative, so it resolves against the
+                                ' process's current directory.
+                                If MapViewer.isShown Then
+                                    MapPrev.ReadFieldFile("fields\" & map & ".fld")
+                                    MapViewer.pctMAP.Image = MapPrev.PaintLocation(x, y)
+                                End If
+                            End If
+                        End While
+                    Finally
+                        sr.Close()
+                    End Try
                 End If
             Next
         Catch ex As Exception

@@ -52,16 +52,23 @@ Public Class JobTests
             Assert.Equal({"status.yml"}, main.lstLOG.Items.Cast(Of String))
             Assert.Equal("Hero", main.txtCname.Text)
             Assert.Equal("Last Bot Status: in game", main.grpStat.Text)
+            ' A profile whose folders are gone still shows its details, with empty file lists.
+            AddBot(main, "Gone")
+            Directory.Delete(Base & "BotOrganizer/Profiles/Gone", True)
+            SelectBot(main, "Gone")
+            Assert.Equal("Gone", main.txtName.Text)
+            Assert.Empty(main.lstCONF.Items)
         End Using
     End Sub
 
     <Fact>
     Public Sub SaveRenamesTheProfileAndItsFolderAndKeepsTheOtherFields()
         Using main As frmMAIN = ShowMain()
+            main.TabControl1.SelectedTab = main.TabPage4
+            Assert.Equal({"No Bot Profile Selected"}, Answering(Sub() main.cmdSave.PerformClick(), Press(DialogResult.OK)))
             AddBot(main, "Alpha")
             AddGroup(main, "Farmers")
             SelectBot(main, "Alpha")
-            main.TabControl1.SelectedTab = main.TabPage4
             main.txtName.Text = "Beta"
             main.cmbGroup2.Text = "Farmers"
             main.cmbINT.Text = "wxstart.exe"
@@ -70,6 +77,14 @@ Public Class JobTests
             Assert.Equal({"Beta|Farmers|1|1|BotOrganizer\Profiles\Beta\Config|BotOrganizer\Profiles\Beta\Logs|BotOrganizer\Profiles\Beta\Plugin"}, Rows("SELECT * FROM BotProfiles"))
             Assert.True(Directory.Exists(Base & "BotOrganizer/Profiles/Beta/Config"))
             Assert.False(Directory.Exists(Base & "BotOrganizer/Profiles/Alpha"))
+            ' A second save starts from the new name; a name that is taken stops the save.
+            main.txtName.Text = "Gamma"
+            Assert.Equal({"Saved settings!"}, Answering(Sub() main.cmdSave.PerformClick(), Press(DialogResult.OK)))
+            AddBot(main, "Other")
+            main.txtName.Text = "Other"
+            Assert.Equal({"Name is already taken"}, Answering(Sub() main.cmdSave.PerformClick(), Press(DialogResult.OK)))
+            Assert.Equal({"Gamma", "Other"}, Rows("SELECT BotName FROM BotProfiles ORDER BY BotName"))
+            Assert.True(Directory.Exists(Base & "BotOrganizer/Profiles/Gamma/Config"))
         End Using
     End Sub
 

@@ -38,11 +38,11 @@ Public Class RuleTests
     End Sub
 
     <Fact>
-    Public Sub NewProfileKeepsItsRowWhenTheTemplateIsMissing()
+    Public Sub NewProfileDropsItsRowWhenTheTemplateIsMissing()
         ResetAndOpen()
         Directory.Delete(DefaultFilesPath, True)
         Assert.Throws(Of DirectoryNotFoundException)(Function() NewProfile("Alpha"))
-        Assert.Equal({"Alpha|All|0|0|BotOrganizer\Profiles\Alpha\Config|BotOrganizer\Profiles\Alpha\Logs|BotOrganizer\Profiles\Alpha\Plugin"}, Rows("SELECT * FROM BotProfiles"))
+        Assert.Empty(Rows("SELECT * FROM BotProfiles"))
     End Sub
 
     <Fact>
