@@ -175,12 +175,9 @@ Public Class frmMAIN
     Private Sub ListFiles(ByVal path As String, ByVal target As ListBox)
         ' A folder that does not exist lists no files.
         Dim fiinfo = New DirectoryInfo(path)
-        If Not fiinfo.Exists Then
-            target.Items.Clear()
-            Return
-        End If
-        Dim finfo() As FileInfo = fiinfo.GetFiles
         target.Items.Clear()
+        If Not fiinfo.Exists Then Return
+        Dim finfo() As FileInfo = fiinfo.GetFiles
         For Each F As FileInfo In finfo
             ' OpenFile appends the list's selected text to the folder path, so the text shown for
             ' each item has to be the bare file name.
