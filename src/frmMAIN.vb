@@ -210,8 +210,8 @@ Public Class frmMAIN
     Private Sub ExecGroup()
         Dim choice As Integer = AskUser("Run All Bots?" + vbNewLine + "This might take a while depending on your Computer's Performance", "Run all bots?")
 
-        ' Only 6 continues, which is the value of DialogResult.Yes and MsgBoxResult.Yes.
-        If choice = 6 Then
+        ' Only Yes continues.
+        If choice = DialogResult.Yes Then
             ' This passes "ALL" where ExecBot passes a profile name, and it uses the filter combo
             ' rather than the profile's own group.
             StartBot(cmbGROUP.Text, "ALL")
@@ -308,7 +308,7 @@ Public Class frmMAIN
         If selt <> "" Then
             Dim choice As Integer = AskUser("Delete Current Bot?" + vbNewLine + "This will delete the Bot Profile along with its files", "Delete Group")
 
-            If choice = 6 Then
+            If choice = DialogResult.Yes Then
                 ' The database row goes first. The recursive delete then removes the Config, Logs
                 ' and Plugin folders along with every file in them.
                 DeleteProfile(selt)
@@ -331,7 +331,7 @@ Public Class frmMAIN
     ''' <remarks></remarks>
     Private Sub DelGroup()
         Dim choice As Integer = AskUser("Delete Current Group?" + vbNewLine + "Please note that all bots that belong to this group revert to the ""All"" Group", "Delete Group")
-        If choice = 6 Then
+        If choice = DialogResult.Yes Then
 
             ' The comparison is case-sensitive here, while BotLister treats any casing of "all" as
             ' the unfiltered list.
@@ -780,7 +780,7 @@ Public Class frmMAIN
             src = FolderBrowse("Import Configuration Files")
 
             Dim choice As Integer = AskUser("This will Overwrite the previous ones. Continue?", "Import Files from this Folder?")
-            If choice = 6 Then
+            If choice = DialogResult.Yes Then
                 CopyDirectory(src, RecieverPath, True)
             End If
         End If
