@@ -89,7 +89,7 @@ Module FileHelper
             If .ShowDialog = Windows.Forms.DialogResult.OK Then
                 Return .SelectedPath
             Else
-                Return CStr(0)
+                Return "0"
             End If
         End With
     End Function
@@ -109,7 +109,7 @@ Module FileHelper
         If dialog.ShowDialog() = Windows.Forms.DialogResult.OK Then
             Return dialog.FileName
         Else
-            Return CStr(0)
+            Return "0"
         End If
     End Function
 

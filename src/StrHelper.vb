@@ -5,9 +5,7 @@ Module StrHelper
     ''' Returns the DialogResult as an integer: Yes is 6, No is 7.
     ''' </summary>
     Public Function AskUser(ByVal msg As String, ByVal title As String) As Integer
-        Dim myResult As Integer
-        myResult = CInt(MessageBox.Show(msg, title, MessageBoxButtons.YesNo, MessageBoxIcon.Question))
-        Return myResult
+        Return CInt(MessageBox.Show(msg, title, MessageBoxButtons.YesNo, MessageBoxIcon.Question))
     End Function
 
     ''' <summary>
