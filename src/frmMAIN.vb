@@ -543,7 +543,7 @@ Public Class frmMAIN
     ''' <param name="sender"></param>
     ''' <param name="e"></param>
     ''' <remarks></remarks>
-    Private Sub ToolStripButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSETTING.Click
+    Private Sub cmdSETTING_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSETTING.Click
         frmSettings.Show()
     End Sub
 
